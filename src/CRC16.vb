@@ -13,9 +13,9 @@ Public Class CRC16
             ' PANGGIL FUNGSI CRC DARI SINI PARAMETER ADALAH NILAI CRC 2 BYTE
             Hicrc = &HFFS 'crc high init
             Locrc = &HFFS 'crc low init
-            ' The buffer always has nine entries, so only bytes 1 to 8 are processed, byte 0
-            ' never; shorter input counts as zeros.
-            For i = 1 To bytebuf.Length - 1
+            ' The buffer always has nine entries, so bytes 0 to 8 are processed; shorter
+            ' input counts as zeros.
+            For i = 0 To bytebuf.Length - 1
                 bytebuf(i) = bytebuf.GetValue(i)
                 Hicrc = Hicrc Xor bytebuf(i)
                 For j = 1 To 8
