@@ -16,7 +16,6 @@ Public Class CRC16
             ' The buffer always has nine entries, so bytes 0 to 8 are processed; shorter
             ' input counts as zeros.
             For i = 0 To bytebuf.Length - 1
-                bytebuf(i) = bytebuf.GetValue(i)
                 Hicrc = Hicrc Xor bytebuf(i)
                 For j = 1 To 8
                     sbit = Hicrc And 1
